@@ -708,8 +708,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Every path that starts something ends the process with End. Failures show a message or are
-    ''' ignored, and the window stays open for another try.
+    ''' Every path that starts something ends the process with End. Failures show a message, and
+    ''' the window stays open for another try.
     ''' </summary>
     Private Sub lblStart_Click(sender As Object, e As EventArgs) Handles lblStart.Click
         ' _AllowStart becomes True only in lblApply_Click and False only in lblReset_Click. Until
@@ -738,7 +738,7 @@ Public Class Form1
                             processUpdate.Verb = "runas"
                             processUpdate.UseShellExecute = False
                             processUpdate.WindowStyle = ProcessWindowStyle.Hidden
-                            Process.Start(processUpdate)
+                            Dim cmdProcess As Process = Process.Start(processUpdate)
                             ' Gives the loader 5 seconds to appear before the check below. A
                             ' loader that takes longer to start is reported as missing.
                             System.Threading.Thread.Sleep(5000)
@@ -750,17 +750,16 @@ Public Class Form1
                             If Process.GetProcessesByName("RAGEPluginHook").Length = 0 Then
                                 MessageBox.Show("Rage Version was checked but the launcher didn't find RAGEPluginHook.exe, please restart the launcher !", "Oops, what are you trying to do ?", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Else
-                                ' A second 5-second wait before the cmd processes are closed. A
+                                ' A second 5-second wait before the cmd process is closed. A
                                 ' successful plugin-loader start therefore keeps the launcher busy
                                 ' for about 10 seconds before it exits.
                                 System.Threading.Thread.Sleep(5000)
                                 Try
-                                    ' GetProcessesByName matches by name alone, so this loop
-                                    ' covers every process named cmd that it returns, not only the
-                                    ' one started above. Any exception leaves the loop and is
-                                    ' ignored.
+                                    ' GetProcessesByName matches by name alone, so the loop
+                                    ' closes only the cmd process whose id is the one started
+                                    ' above. Any exception leaves the loop and is ignored.
                                     For Each proc As Process In System.Diagnostics.Process.GetProcessesByName("cmd")
-                                        proc.Kill()
+                                        If proc.Id = cmdProcess.Id Then proc.Kill()
                                     Next
                                 Catch ex As Exception
 
@@ -778,7 +777,7 @@ Public Class Form1
                             System.Diagnostics.Process.Start("steam://rungameid/271590")
                             End
                         Catch ex As Exception
-
+                            MessageBox.Show(ex.Message, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
 
                     End If
@@ -793,7 +792,7 @@ Public Class Form1
                             processUpdate.Verb = "runas"
                             processUpdate.UseShellExecute = False
                             processUpdate.WindowStyle = ProcessWindowStyle.Hidden
-                            Process.Start(processUpdate)
+                            Dim cmdProcess As Process = Process.Start(processUpdate)
                             System.Threading.Thread.Sleep(5000)
                             For Each P As Process In Process.GetProcesses()
                                 Console.WriteLine(P.ProcessName)
@@ -804,7 +803,7 @@ Public Class Form1
                                 System.Threading.Thread.Sleep(5000)
                                 Try
                                     For Each proc As Process In System.Diagnostics.Process.GetProcessesByName("cmd")
-                                        proc.Kill()
+                                        If proc.Id = cmdProcess.Id Then proc.Kill()
                                     Next
                                 Catch ex As Exception
 
@@ -817,12 +816,12 @@ Public Class Form1
                     Else
                         Try
                             ' Starts PlayGTAV.exe from the applied folder. If Start throws, the
-                            ' exception is ignored and the launcher stays open; End is reached
+                            ' error is shown and the launcher stays open; End is reached
                             ' only when Start returns.
                             Process.Start(_Normal & "\PlayGTAV.exe")
                             End
                         Catch ex As Exception
-
+                            MessageBox.Show(ex.Message, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End If
                 End If
@@ -838,7 +837,7 @@ Public Class Form1
                             processUpdate.Verb = "runas"
                             processUpdate.UseShellExecute = False
                             processUpdate.WindowStyle = ProcessWindowStyle.Hidden
-                            Process.Start(processUpdate)
+                            Dim cmdProcess As Process = Process.Start(processUpdate)
                             System.Threading.Thread.Sleep(5000)
                             For Each P As Process In Process.GetProcesses()
                                 Console.WriteLine(P.ProcessName)
@@ -849,7 +848,7 @@ Public Class Form1
                                 System.Threading.Thread.Sleep(5000)
                                 Try
                                     For Each proc As Process In System.Diagnostics.Process.GetProcessesByName("cmd")
-                                        proc.Kill()
+                                        If proc.Id = cmdProcess.Id Then proc.Kill()
                                     Next
                                 Catch ex As Exception
 
@@ -864,12 +863,13 @@ Public Class Form1
                             System.Diagnostics.Process.Start("steam://rungameid/271590")
                             End
                         Catch ex As Exception
-
+                            MessageBox.Show(ex.Message, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
 
                     End If
                 Else
                     If cbRage.Checked = True Then
+                        Dim cmdProcess As Process = Nothing
                         Try
                             Dim processUpdate As New ProcessStartInfo
                             processUpdate = New ProcessStartInfo
@@ -879,7 +879,7 @@ Public Class Form1
                             processUpdate.Verb = "runas"
                             processUpdate.UseShellExecute = False
                             processUpdate.WindowStyle = ProcessWindowStyle.Hidden
-                            Process.Start(processUpdate)
+                            cmdProcess = Process.Start(processUpdate)
                             System.Threading.Thread.Sleep(5000)
                             For Each P As Process In Process.GetProcesses()
                                 Console.WriteLine(P.ProcessName)
@@ -890,7 +890,7 @@ Public Class Form1
                                 System.Threading.Thread.Sleep(5000)
                                 Try
                                     For Each proc As Process In System.Diagnostics.Process.GetProcessesByName("cmd")
-                                        proc.Kill()
+                                        If proc.Id = cmdProcess.Id Then proc.Kill()
                                     Next
                                 Catch ex As Exception
 
@@ -898,11 +898,11 @@ Public Class Form1
                                 End
                             End If
                         Catch ex As Exception
-                            ' On this path only, a failure also closes the cmd processes found by
-                            ' name before the message is shown.
+                            ' On this path only, a failure also closes the cmd process started
+                            ' above, if it started, before the message is shown.
                             Try
                                 For Each proc As Process In System.Diagnostics.Process.GetProcessesByName("cmd")
-                                    proc.Kill()
+                                    If cmdProcess IsNot Nothing AndAlso proc.Id = cmdProcess.Id Then proc.Kill()
                                 Next
                             Catch ex2 As Exception
 
@@ -915,7 +915,7 @@ Public Class Form1
                             Process.Start(_Modded & "\PlayGTAV.exe")
                             End
                         Catch ex As Exception
-
+                            MessageBox.Show(ex.Message, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End If
                 End If

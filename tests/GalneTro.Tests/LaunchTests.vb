@@ -109,9 +109,15 @@ Public Class LaunchTests
 
     <Fact>
     Sub RageVersionStartsThePluginLoaderThroughCmdAndEnds()
-        Assert.Equal(0, Launch("lblModdedClick", "lblApply", "cbRage", "lblStart"))
-        Assert.Equal({"started in " & modded}, Started(modded, "RAGEPluginHook"))
-        Assert.Empty(Started(modded, "PlayGTAV"))
+        ' A command window of the user's own, which the launcher leaves open.
+        Dim cmd = Path.Combine(Repository, "stubs", "bin", "C:", "Windows", "System32", "cmd.exe")
+        Using other = Process.Start(New ProcessStartInfo(cmd, "/C bin/sleep 60") With {.UseShellExecute = False, .WorkingDirectory = "/"})
+            Assert.Equal(0, Launch("lblModdedClick", "lblApply", "cbRage", "lblStart"))
+            Assert.Equal({"started in " & modded}, Started(modded, "RAGEPluginHook"))
+            Assert.Empty(Started(modded, "PlayGTAV"))
+            Assert.False(other.HasExited)
+            other.Kill()
+        End Using
     End Sub
 
     <Fact>
