@@ -1,5 +1,5 @@
 ''' <summary>
-''' J7-J9, J11 and J12's Start: Apply, Rage Version and Start, on stand-in game folders. The starts
+''' Apply, Rage Version and Start, on stand-in game folders. The starts
 ''' that end the launcher run in a child process (see Launcher).
 ''' </summary>
 Public Class LaunchTests

@@ -1,9 +1,10 @@
 ''' <summary>
-''' The child process for the tests whose success ends the process with End (J9, J11): it shows the
-''' launcher's main window on the settings file that XDG_CONFIG_HOME points at, then clicks the
-''' controls named in its arguments in turn ("name=folder" answers the folder dialog it opens) and
-''' writes the caption of each message box to the file "messages" in its working folder. End ends it
-''' with code 0; once the last click has returned with the launcher still open, it ends with code 3.
+''' The child process for the tests whose success ends the process with End (direct and
+''' plugin-loader starts): it shows the launcher's main window on the settings file that
+''' XDG_CONFIG_HOME points at, then clicks the controls named in its arguments in turn
+''' ("name=folder" answers the folder dialog it opens) and writes the caption of each message box to
+''' the file "messages" in its working folder. End ends it with code 0; once the last click has
+''' returned with the launcher still open, it ends with code 3.
 ''' </summary>
 Module Launcher
     Function Main(args As String()) As Integer

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J2-J6, J12 and J14: the folder setup and everything that is kept in the settings file.
+''' The folder setup, (Change), Reset, "New Version?" and everything that is kept in the settings file.
 ''' </summary>
 Public Class SettingsTests
     Inherits LauncherTest

@@ -1,4 +1,4 @@
-''' <summary>J1, J6 and J15: the main window, How to use and minimise.</summary>
+''' <summary>The main window, How to use and minimise.</summary>
 Public Class WindowTests
     Inherits LauncherTest
 
