@@ -696,7 +696,7 @@ Public Class Form1
     ''' End exits the process at once. Form1_Closing and the closing events of other forms are not
     ''' raised.
     ''' </summary>
-    Private Sub Label6_Click(sender As Object, e As EventArgs) Handles lblClose.Click
+    Private Sub lblClose_Click(sender As Object, e As EventArgs) Handles lblClose.Click
         End
     End Sub
 
@@ -727,18 +727,18 @@ Public Class Form1
                             ' The plugin loader is started through cmd.exe with the install folder
                             ' as the working directory. That directory is how the bare name
                             ' RAGEPluginHook.exe in the arguments is found.
-                            Dim processUpdate As New ProcessStartInfo
-                            processUpdate = New ProcessStartInfo
-                            processUpdate.FileName = "C:\\Windows\\System32\\cmd.exe"
+                            Dim cmdStartInfo As New ProcessStartInfo
+                            cmdStartInfo = New ProcessStartInfo
+                            cmdStartInfo.FileName = "C:\\Windows\\System32\\cmd.exe"
                             ' _Normal is the original folder. The mode 2 branches use _Modded
                             ' here, and that is the only difference between the two modes'
                             ' plugin-loader paths.
-                            processUpdate.WorkingDirectory = _Normal
-                            processUpdate.Arguments = "/C RAGEPluginHook.exe"
-                            processUpdate.Verb = "runas"
-                            processUpdate.UseShellExecute = False
-                            processUpdate.WindowStyle = ProcessWindowStyle.Hidden
-                            Dim cmdProcess As Process = Process.Start(processUpdate)
+                            cmdStartInfo.WorkingDirectory = _Normal
+                            cmdStartInfo.Arguments = "/C RAGEPluginHook.exe"
+                            cmdStartInfo.Verb = "runas"
+                            cmdStartInfo.UseShellExecute = False
+                            cmdStartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                            Dim cmdProcess As Process = Process.Start(cmdStartInfo)
                             ' Gives the loader 5 seconds to appear before the check below. A
                             ' loader that takes longer to start is reported as missing.
                             System.Threading.Thread.Sleep(5000)
@@ -784,15 +784,15 @@ Public Class Form1
                 Else
                     If cbRage.Checked = True Then
                         Try
-                            Dim processUpdate As New ProcessStartInfo
-                            processUpdate = New ProcessStartInfo
-                            processUpdate.FileName = "C:\\Windows\\System32\\cmd.exe"
-                            processUpdate.WorkingDirectory = _Normal
-                            processUpdate.Arguments = "/C RAGEPluginHook.exe"
-                            processUpdate.Verb = "runas"
-                            processUpdate.UseShellExecute = False
-                            processUpdate.WindowStyle = ProcessWindowStyle.Hidden
-                            Dim cmdProcess As Process = Process.Start(processUpdate)
+                            Dim cmdStartInfo As New ProcessStartInfo
+                            cmdStartInfo = New ProcessStartInfo
+                            cmdStartInfo.FileName = "C:\\Windows\\System32\\cmd.exe"
+                            cmdStartInfo.WorkingDirectory = _Normal
+                            cmdStartInfo.Arguments = "/C RAGEPluginHook.exe"
+                            cmdStartInfo.Verb = "runas"
+                            cmdStartInfo.UseShellExecute = False
+                            cmdStartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                            Dim cmdProcess As Process = Process.Start(cmdStartInfo)
                             System.Threading.Thread.Sleep(5000)
                             For Each P As Process In Process.GetProcesses()
                                 Console.WriteLine(P.ProcessName)
@@ -829,15 +829,15 @@ Public Class Form1
                 If cbSteam.Checked = True Then
                     If cbRage.Checked = True Then
                         Try
-                            Dim processUpdate As New ProcessStartInfo
-                            processUpdate = New ProcessStartInfo
-                            processUpdate.FileName = "C:\\Windows\\System32\\cmd.exe"
-                            processUpdate.WorkingDirectory = _Modded
-                            processUpdate.Arguments = "/C RAGEPluginHook.exe"
-                            processUpdate.Verb = "runas"
-                            processUpdate.UseShellExecute = False
-                            processUpdate.WindowStyle = ProcessWindowStyle.Hidden
-                            Dim cmdProcess As Process = Process.Start(processUpdate)
+                            Dim cmdStartInfo As New ProcessStartInfo
+                            cmdStartInfo = New ProcessStartInfo
+                            cmdStartInfo.FileName = "C:\\Windows\\System32\\cmd.exe"
+                            cmdStartInfo.WorkingDirectory = _Modded
+                            cmdStartInfo.Arguments = "/C RAGEPluginHook.exe"
+                            cmdStartInfo.Verb = "runas"
+                            cmdStartInfo.UseShellExecute = False
+                            cmdStartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                            Dim cmdProcess As Process = Process.Start(cmdStartInfo)
                             System.Threading.Thread.Sleep(5000)
                             For Each P As Process In Process.GetProcesses()
                                 Console.WriteLine(P.ProcessName)
@@ -871,15 +871,15 @@ Public Class Form1
                     If cbRage.Checked = True Then
                         Dim cmdProcess As Process = Nothing
                         Try
-                            Dim processUpdate As New ProcessStartInfo
-                            processUpdate = New ProcessStartInfo
-                            processUpdate.FileName = "C:\\Windows\\System32\\cmd.exe"
-                            processUpdate.WorkingDirectory = _Modded
-                            processUpdate.Arguments = "/C RAGEPluginHook.exe"
-                            processUpdate.Verb = "runas"
-                            processUpdate.UseShellExecute = False
-                            processUpdate.WindowStyle = ProcessWindowStyle.Hidden
-                            cmdProcess = Process.Start(processUpdate)
+                            Dim cmdStartInfo As New ProcessStartInfo
+                            cmdStartInfo = New ProcessStartInfo
+                            cmdStartInfo.FileName = "C:\\Windows\\System32\\cmd.exe"
+                            cmdStartInfo.WorkingDirectory = _Modded
+                            cmdStartInfo.Arguments = "/C RAGEPluginHook.exe"
+                            cmdStartInfo.Verb = "runas"
+                            cmdStartInfo.UseShellExecute = False
+                            cmdStartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                            cmdProcess = Process.Start(cmdStartInfo)
                             System.Threading.Thread.Sleep(5000)
                             For Each P As Process In Process.GetProcesses()
                                 Console.WriteLine(P.ProcessName)
