@@ -728,7 +728,6 @@ Public Class Form1
                             ' as the working directory. That directory is how the bare name
                             ' RAGEPluginHook.exe in the arguments is found.
                             Dim cmdStartInfo As New ProcessStartInfo
-                            cmdStartInfo = New ProcessStartInfo
                             cmdStartInfo.FileName = "C:\\Windows\\System32\\cmd.exe"
                             ' _Normal is the original folder. The mode 2 branches use _Modded
                             ' here, and that is the only difference between the two modes'
@@ -785,7 +784,6 @@ Public Class Form1
                     If cbRage.Checked = True Then
                         Try
                             Dim cmdStartInfo As New ProcessStartInfo
-                            cmdStartInfo = New ProcessStartInfo
                             cmdStartInfo.FileName = "C:\\Windows\\System32\\cmd.exe"
                             cmdStartInfo.WorkingDirectory = _Normal
                             cmdStartInfo.Arguments = "/C RAGEPluginHook.exe"
@@ -830,7 +828,6 @@ Public Class Form1
                     If cbRage.Checked = True Then
                         Try
                             Dim cmdStartInfo As New ProcessStartInfo
-                            cmdStartInfo = New ProcessStartInfo
                             cmdStartInfo.FileName = "C:\\Windows\\System32\\cmd.exe"
                             cmdStartInfo.WorkingDirectory = _Modded
                             cmdStartInfo.Arguments = "/C RAGEPluginHook.exe"
@@ -872,7 +869,6 @@ Public Class Form1
                         Dim cmdProcess As Process = Nothing
                         Try
                             Dim cmdStartInfo As New ProcessStartInfo
-                            cmdStartInfo = New ProcessStartInfo
                             cmdStartInfo.FileName = "C:\\Windows\\System32\\cmd.exe"
                             cmdStartInfo.WorkingDirectory = _Modded
                             cmdStartInfo.Arguments = "/C RAGEPluginHook.exe"
