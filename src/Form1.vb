@@ -196,7 +196,7 @@ Public Class Form1
                     ' The recursive call runs the whole prompt again. When it returns, nothing
                     ' else in this frame executes, because every later step sits in an Else
                     ' branch.
-                    [Normal]()
+                    Normal()
                 Else
 
                     ' Each passed file waits 50 ms on the UI thread before the next check. A
@@ -213,7 +213,7 @@ Public Class Form1
                         lblFilecheckNormal.Visible = False
                         lblCheckNormal.Visible = False
                         lblCheckNormal.Text = "0/24"
-                        [Normal]()
+                        Normal()
                     Else
                         System.Threading.Thread.Sleep(50)
                         lblCheckNormal.Text = "2/24"
@@ -221,7 +221,7 @@ Public Class Form1
                             lblFilecheckNormal.Visible = False
                             lblCheckNormal.Visible = False
                             lblCheckNormal.Text = "0/24"
-                            [Normal]()
+                            Normal()
                         Else
                             System.Threading.Thread.Sleep(50)
                             lblCheckNormal.Text = "3/24"
@@ -229,7 +229,7 @@ Public Class Form1
                                 lblFilecheckNormal.Visible = False
                                 lblCheckNormal.Visible = False
                                 lblCheckNormal.Text = "0/24"
-                                [Normal]()
+                                Normal()
                             Else
                                 System.Threading.Thread.Sleep(50)
                                 lblCheckNormal.Text = "4/24"
@@ -237,7 +237,7 @@ Public Class Form1
                                     lblFilecheckNormal.Visible = False
                                     lblCheckNormal.Visible = False
                                     lblCheckNormal.Text = "0/24"
-                                    [Normal]()
+                                    Normal()
                                 Else
                                     System.Threading.Thread.Sleep(50)
                                     lblCheckNormal.Text = "5/24"
@@ -245,7 +245,7 @@ Public Class Form1
                                         lblFilecheckNormal.Visible = False
                                         lblCheckNormal.Visible = False
                                         lblCheckNormal.Text = "0/24"
-                                        [Normal]()
+                                        Normal()
                                     Else
                                         System.Threading.Thread.Sleep(50)
                                         lblCheckNormal.Text = "6/24"
@@ -253,7 +253,7 @@ Public Class Form1
                                             lblFilecheckNormal.Visible = False
                                             lblCheckNormal.Visible = False
                                             lblCheckNormal.Text = "0/24"
-                                            [Normal]()
+                                            Normal()
                                         Else
                                             System.Threading.Thread.Sleep(50)
                                             lblCheckNormal.Text = "7/24"
@@ -261,7 +261,7 @@ Public Class Form1
                                                 lblFilecheckNormal.Visible = False
                                                 lblCheckNormal.Visible = False
                                                 lblCheckNormal.Text = "0/24"
-                                                [Normal]()
+                                                Normal()
                                             Else
                                                 System.Threading.Thread.Sleep(50)
                                                 lblCheckNormal.Text = "8/24"
@@ -269,7 +269,7 @@ Public Class Form1
                                                     lblFilecheckNormal.Visible = False
                                                     lblCheckNormal.Visible = False
                                                     lblCheckNormal.Text = "0/24"
-                                                    [Normal]()
+                                                    Normal()
                                                 Else
                                                     System.Threading.Thread.Sleep(50)
                                                     lblCheckNormal.Text = "9/24"
@@ -277,7 +277,7 @@ Public Class Form1
                                                         lblFilecheckNormal.Visible = False
                                                         lblCheckNormal.Visible = False
                                                         lblCheckNormal.Text = "0/24"
-                                                        [Normal]()
+                                                        Normal()
                                                     Else
                                                         System.Threading.Thread.Sleep(50)
                                                         lblCheckNormal.Text = "10/24"
@@ -285,7 +285,7 @@ Public Class Form1
                                                             lblFilecheckNormal.Visible = False
                                                             lblCheckNormal.Visible = False
                                                             lblCheckNormal.Text = "0/24"
-                                                            [Normal]()
+                                                            Normal()
                                                         Else
                                                             System.Threading.Thread.Sleep(50)
                                                             lblCheckNormal.Text = "11/24"
@@ -293,7 +293,7 @@ Public Class Form1
                                                                 lblFilecheckNormal.Visible = False
                                                                 lblCheckNormal.Visible = False
                                                                 lblCheckNormal.Text = "0/24"
-                                                                [Normal]()
+                                                                Normal()
                                                             Else
                                                                 System.Threading.Thread.Sleep(50)
                                                                 lblCheckNormal.Text = "12/24"
@@ -301,7 +301,7 @@ Public Class Form1
                                                                     lblFilecheckNormal.Visible = False
                                                                     lblCheckNormal.Visible = False
                                                                     lblCheckNormal.Text = "0/24"
-                                                                    [Normal]()
+                                                                    Normal()
                                                                 Else
                                                                     System.Threading.Thread.Sleep(50)
                                                                     lblCheckNormal.Text = "13/24"
@@ -309,7 +309,7 @@ Public Class Form1
                                                                         lblFilecheckNormal.Visible = False
                                                                         lblCheckNormal.Visible = False
                                                                         lblCheckNormal.Text = "0/24"
-                                                                        [Normal]()
+                                                                        Normal()
                                                                     Else
                                                                         System.Threading.Thread.Sleep(50)
                                                                         lblCheckNormal.Text = "14/24"
@@ -317,7 +317,7 @@ Public Class Form1
                                                                             lblFilecheckNormal.Visible = False
                                                                             lblCheckNormal.Visible = False
                                                                             lblCheckNormal.Text = "0/24"
-                                                                            [Normal]()
+                                                                            Normal()
                                                                         Else
                                                                             System.Threading.Thread.Sleep(50)
                                                                             lblCheckNormal.Text = "15/24"
@@ -325,7 +325,7 @@ Public Class Form1
                                                                                 lblFilecheckNormal.Visible = False
                                                                                 lblCheckNormal.Visible = False
                                                                                 lblCheckNormal.Text = "0/24"
-                                                                                [Normal]()
+                                                                                Normal()
                                                                             Else
                                                                                 System.Threading.Thread.Sleep(50)
                                                                                 lblCheckNormal.Text = "16/24"
@@ -333,7 +333,7 @@ Public Class Form1
                                                                                     lblFilecheckNormal.Visible = False
                                                                                     lblCheckNormal.Visible = False
                                                                                     lblCheckNormal.Text = "0/24"
-                                                                                    [Normal]()
+                                                                                    Normal()
                                                                                 Else
                                                                                     System.Threading.Thread.Sleep(50)
                                                                                     lblCheckNormal.Text = "17/24"
@@ -341,7 +341,7 @@ Public Class Form1
                                                                                         lblFilecheckNormal.Visible = False
                                                                                         lblCheckNormal.Visible = False
                                                                                         lblCheckNormal.Text = "0/24"
-                                                                                        [Normal]()
+                                                                                        Normal()
                                                                                     Else
                                                                                         System.Threading.Thread.Sleep(50)
                                                                                         lblCheckNormal.Text = "18/24"
@@ -349,7 +349,7 @@ Public Class Form1
                                                                                             lblFilecheckNormal.Visible = False
                                                                                             lblCheckNormal.Visible = False
                                                                                             lblCheckNormal.Text = "0/24"
-                                                                                            [Normal]()
+                                                                                            Normal()
                                                                                         Else
                                                                                             System.Threading.Thread.Sleep(50)
                                                                                             lblCheckNormal.Text = "19/24"
@@ -357,7 +357,7 @@ Public Class Form1
                                                                                                 lblFilecheckNormal.Visible = False
                                                                                                 lblCheckNormal.Visible = False
                                                                                                 lblCheckNormal.Text = "0/24"
-                                                                                                [Normal]()
+                                                                                                Normal()
                                                                                             Else
                                                                                                 System.Threading.Thread.Sleep(50)
                                                                                                 lblCheckNormal.Text = "20/24"
@@ -365,7 +365,7 @@ Public Class Form1
                                                                                                     lblFilecheckNormal.Visible = False
                                                                                                     lblCheckNormal.Visible = False
                                                                                                     lblCheckNormal.Text = "0/24"
-                                                                                                    [Normal]()
+                                                                                                    Normal()
                                                                                                 Else
                                                                                                     System.Threading.Thread.Sleep(50)
                                                                                                     lblCheckNormal.Text = "21/24"
@@ -373,7 +373,7 @@ Public Class Form1
                                                                                                         lblFilecheckNormal.Visible = False
                                                                                                         lblCheckNormal.Visible = False
                                                                                                         lblCheckNormal.Text = "0/24"
-                                                                                                        [Normal]()
+                                                                                                        Normal()
                                                                                                     Else
                                                                                                         System.Threading.Thread.Sleep(50)
                                                                                                         lblCheckNormal.Text = "22/24"
@@ -381,7 +381,7 @@ Public Class Form1
                                                                                                             lblFilecheckNormal.Visible = False
                                                                                                             lblCheckNormal.Visible = False
                                                                                                             lblCheckNormal.Text = "0/24"
-                                                                                                            [Normal]()
+                                                                                                            Normal()
                                                                                                         Else
                                                                                                             System.Threading.Thread.Sleep(50)
                                                                                                             lblCheckNormal.Text = "23/24"
@@ -389,7 +389,7 @@ Public Class Form1
                                                                                                                 lblFilecheckNormal.Visible = False
                                                                                                                 lblCheckNormal.Visible = False
                                                                                                                 lblCheckNormal.Text = "0/24"
-                                                                                                                [Normal]()
+                                                                                                                Normal()
                                                                                                             Else
                                                                                                                 System.Threading.Thread.Sleep(50)
                                                                                                                 ' All 24 files were found. Only now are the label,
@@ -973,7 +973,7 @@ Public Class Form1
         My.Computer.FileSystem.DeleteFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\ModdedLauncher.Launcher")
         Instructions.Show()
         ' A reset restarts the same two-step folder setup as a first run.
-        [Normal]()
+        Normal()
     End Sub
 
     ''' <summary>
